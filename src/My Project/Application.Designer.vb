@@ -1,0 +1,8 @@
+Namespace My
+    Partial Friend Class MyApplication
+        <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+        Protected Overrides Sub OnCreateMainForm()
+            Me.MainForm = Global.e_Pharmacy_Manager.frm_Main
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,48 @@
+Imports e_Pharmacy_Manager.My
+
+Public Class StartTests
+    <Fact>
+    Public Sub MainWindowOpensTheDatabaseAndShowsTheSavedStoreName()
+        Dim app = MyProject.Application.Info.AssemblyName
+        SaveSetting(app, "Options", "Name", "SHIV MEDICALS")
+        Try
+            StartOn("INSERT INTO Contacts (FullName) VALUES ('RAJ AGENCIES')")
+            Assert.Equal("SHIV MEDICALS", MyProject.Forms.frm_Main.Text)
+            Assert.Equal("SHIV MEDICALS", MyProject.Forms.frm_Main.lblCaption.Text)
+            Dim names As New ComboBox
+            Module1.FillCombo("FullName", "Contacts", names)
+            Assert.Equal({"RAJ AGENCIES"}, names.Items.Cast(Of String))
+        Finally
+            DeleteSetting(app, "Options", "Name")
+        End Try
+    End Sub
+End Class
+
+Public Class ReportWindowTests
+    <Fact>
+    Public Sub ShowsRowsAndTitleWithTheTotalOfEachReport()
+        StartOn("INSERT INTO Sale_Details (ID, Medicine, Cost) VALUES (1, 'ALPRAX', 1500.5), (2, 'CROCIN', 29.5)")
+        Dim grid As New List(Of String), total As String = Nothing
+        Dim read = Sub(f As Form)
+                       Dim report = CType(f, frm_DataGridReport)
+                       grid = GridRows(report.DataGridView1)
+                       total = If(report.lblTotal.Visible, report.lblTotal.Text, "")
+                   End Sub
+        Dim shown = Modals(Sub() Module1.LoadDataGridReport("Select Medicine, Cost from Sale_Details order by Medicine", "Sales", 1), read:=read)
+        Assert.Equal({"Sales"}, shown)
+        Assert.Equal({"ALPRAX|1500.5", "CROCIN|29.5"}, grid)
+        Assert.Equal("Total: 1530.00", total)
+        ' The same window shows the next report, which has no total column.
+        shown = Modals(Sub() Module1.LoadDataGridReport("Select Medicine from Sale_Details where ID=2", "Medicines", 0), read:=read)
+        Assert.Equal({"Medicines"}, shown)
+        Assert.Equal({"CROCIN"}, grid)
+        Assert.Equal("", total)
+    End Sub
+
+    <Fact>
+    Public Sub SaysNoRecordsFoundAndOpensNoWindowWhenThereAreNoRows()
+        StartOn()
+        Dim shown = Modals(Sub() Module1.LoadDataGridReport("Select * from Contacts", "Address Book"))
+        Assert.Equal({"No Records Found." & Space(30)}, shown)
+    End Sub
+End Class
