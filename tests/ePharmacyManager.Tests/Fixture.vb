@@ -15,6 +15,9 @@ Friend Module Fixture
             cmd.ExecuteNonQuery()
         End Using
         MyProject.Forms.frm_Main = Nothing
+        MyProject.Forms.frmContactList = Nothing
+        MyProject.Forms.frmDemandList = Nothing
+        MyProject.Forms.frm_Reports = Nothing
         MyProject.Forms.frm_Main.Show()
     End Sub
 
