@@ -25,7 +25,7 @@ Partial Class frmDemandList
         Me.cmbMedicine = New System.Windows.Forms.ComboBox()
         Me.lblMedicine = New System.Windows.Forms.Label()
         Me.lblCost = New System.Windows.Forms.Label()
-        Me.gridBill = New System.Windows.Forms.DataGridView()
+        Me.gridBill = New AskingDataGridView()
         Me.Medicine = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Company = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Stockist = New System.Windows.Forms.DataGridViewTextBoxColumn()
