@@ -67,8 +67,8 @@ Friend Class frm_Reports
 			
 			
 			LoadDataGridReport(criteria, "Current Stock as on " & ToDate.ToString("dd-MMM-yyyy"), 9)
-			Me.Dispose()
 			Me.Close()
+			Me.Dispose()
 		Else
 			If radioMonthly.Checked = True Then
 				If radioDetailed.Checked = True Then
@@ -85,8 +85,8 @@ Friend Class frm_Reports
 					LoadDataGridReport("Select MonthName(Month(On_Date)) as [MONTH], " & "SUM(Stock.Rate * Stock.No_of_Unit) AS [Sale Rate], SUM(Stock.PTR * Stock.No_of_Unit) AS [Purchase Rate] " & " FROM Stock " & " WHERE Year(Stock.On_Date)=" & Year(DTPicker1.Value) & " " & "GROUP BY Month(On_Date), Year(On_Date)" & " " & " ORDER BY Month(On_Date) ASC", "Medicine Purchase For Year: " & Year(DTPicker1.Value), 0)
 				End If
 			End If
-			Me.Dispose()
 			Me.Close()
+			Me.Dispose()
 		End If
 	End Sub
 	
@@ -135,8 +135,8 @@ Friend Class frm_Reports
 			' The yearly sales report ignores the Summary/Detailed choice.
 			LoadDataGridReport("Select MonthName(Month(Sale_Date)) As [Month], SUM(Cost) as [Sales Price], SUM(Purchase_Cost) as [Purchase Price], (SUM(Cost)-SUM(Purchase_Cost)) as Profit " & " FROM Sales, Sale_Details  " & " WHERE Sales.ID=Sale_Details.ID and" & " Year(Sale_Date)=" & Year(DTPicker1.Value) & " GROUP by Month(Sale_Date) " & " ORDER BY Month(Sale_Date) ASC", "Medicine Sales For Year: " & Year(DTPicker1.Value), 3)
 		End If
-		Me.Dispose()
 		Me.Close()
+		Me.Dispose()
 	End Sub
 	
 	Private Sub btnH1Sales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnH1Sales.Click
@@ -152,7 +152,7 @@ Friend Class frm_Reports
 		Else
 			LoadDataGridReport("Select MonthName(Month(Sale_Date)) As [Month], SUM(Cost) as [Total Sale Price], SUM(Purchase_Cost) as [Total Cost Price], (SUM(Cost)-SUM(Purchase_Cost)) as Profit" & " FROM Sales, Sale_Details, Medicine  " & " WHERE Sale_Date >= #3/1/2014# AND Sales.ID=Sale_Details.ID and" & " Year(Sale_Date)=" & Year(DTPicker1.Value) & " and Medicine.Medicine=Sale_Details.Medicine and Medicine.IsH1 = True " & " GROUP by Month(Sale_Date) " & " ORDER BY Month(Sale_Date) ASC", "Medicine Sales For Year: " & Year(DTPicker1.Value), 3)
 		End If
-		Me.Dispose()
 		Me.Close()
+		Me.Dispose()
 	End Sub
 End Class
