@@ -42,7 +42,7 @@ Friend Module Fixture
         AddHandler timer.Tick, Sub()
                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso answered.Add(x)).ToList()
                                        Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       shown.Add(If(text Is Nothing, f.Text, CStr(text?.GetValue(f))))
+                                       shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
                                        If read IsNot Nothing Then read(f)
                                        f.DialogResult = reply
                                    Next
