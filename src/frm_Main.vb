@@ -6,20 +6,21 @@ Public Class frm_Main
     End Sub
 
     Private Sub btnContactList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnContactList.Click
-        frmContactList.ShowDialog()
+        Call New frmContactList().ShowDialog()
     End Sub
 
     Private Sub btnDemandList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDemandList.Click
-        frmDemandList.ShowDialog()
+        Call New frmDemandList().ShowDialog()
     End Sub
 
     Private Sub btnReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReports.Click
-        frm_Reports.ShowDialog()
+        Call New frm_Reports().ShowDialog()
     End Sub
 
     Private Sub btnStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStock.Click
         ' The reports screen in Stock mode values the stock left instead of listing purchases.
-        frm_Reports.lblCaption.Text = "Stock"
-        frm_Reports.ShowDialog()
+        Dim stock As New frm_Reports
+        stock.lblCaption.Text = "Stock"
+        stock.ShowDialog()
     End Sub
 End Class

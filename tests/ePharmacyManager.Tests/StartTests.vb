@@ -16,6 +16,20 @@ Public Class StartTests
             DeleteSetting(app, "Options", "Name")
         End Try
     End Sub
+
+    <Fact>
+    Public Sub EachButtonOpensItsScreenAsNewWhicheverWayTheLastOneWasClosed()
+        StartOn("INSERT INTO Demand_List VALUES ('ALPRAZOLAM', 'SUN', 20, 'XYZ PHARMA')")
+        Dim main = MyProject.Forms.frm_Main, caption As String = Nothing, demands As New List(Of Integer)
+        ' Cancel hides each screen as its title bar's close box does.
+        Modals(Sub() main.btnStock.PerformClick(), DialogResult.Cancel)
+        Modals(Sub() main.btnReports.PerformClick(), DialogResult.Cancel, Sub(f) caption = CType(f, frm_Reports).lblCaption.Text)
+        Assert.Equal("Purchase && Sales Reports", caption) ' shown as "Purchase & Sales Reports"
+        For i = 1 To 2
+            Modals(Sub() main.btnDemandList.PerformClick(), DialogResult.Cancel, Sub(f) demands.Add(CType(f, frmDemandList).gridBill.Rows.Count))
+        Next
+        Assert.Equal({1, 1}, demands)
+    End Sub
 End Class
 
 Public Class ReportWindowTests
