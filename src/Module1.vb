@@ -213,8 +213,6 @@ Module Module1
     Function GetSQLSafeString(ByVal sql As String) As String
         ' Doubling each quote keeps an apostrophe inside a quoted SQL literal.
         sql = sql.Replace("'", "''")
-        sql = sql.Replace("(", "\(")
-        sql = sql.Replace(")", "\)")
         Return sql
     End Function
 

@@ -80,6 +80,7 @@ Public Class frmContactList
             If Len(dr.Item("M1").ToString) > 0 Then txtMobile.Text = dr.Item("M1").ToString
             Exit While
         End While
+        dr.Close()
     End Sub
     Private Sub txtLandline1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLandline1.KeyDown
         If e.KeyCode = Keys.Enter Then Me.txtLandline2.Focus()

@@ -13,6 +13,7 @@ Public Class frmDemandList
         While dr.Read
             gridBill.Rows.Add(New String() {dr.Item("Medicine").ToString, dr.Item("Company").ToString, dr.Item("Stockist").ToString, dr.Item("Quantity").ToString})
         End While
+        dr.Close()
     End Sub
 
     Private Sub cmbMedicine_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbMedicine.KeyPress
@@ -46,6 +47,7 @@ Public Class frmDemandList
             ' selected.
             cmbStockist.SelectedIndex = 0
         Loop
+        dr.Close()
         txtQuantity.Text = ""
     End Sub
 
@@ -78,8 +80,8 @@ Public Class frmDemandList
     End Sub
 
     Private Sub Clear_Form()
-        ' Needs at least one medicine in the list, or setting index 0 throws.
-        cmbMedicine.SelectedIndex = 0
+        ' With no medicine in the list there is no index 0 to select, so the typed name is cleared.
+        If cmbMedicine.Items.Count > 0 Then cmbMedicine.SelectedIndex = 0 Else cmbMedicine.Text = ""
         txtQuantity.Text = ""
         cmbMedicine.Focus()
     End Sub
@@ -87,7 +89,7 @@ Public Class frmDemandList
     Private Sub gridBill_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles gridBill.UserDeletingRow
         If MsgBox("Do you want to delete this row " & vbCrLf & vbCrLf & "Medicine: " & e.Row.Cells(0).Value & vbCrLf & "Company:" & e.Row.Cells(1).Value & vbCrLf & "Stockist: " & e.Row.Cells(2).Value & vbCrLf & "Quantity: " & e.Row.Cells(3).Value & vbCrLf, MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
             ' Rows are matched on their four shown values, not on a key, so every table row with
-            ' the same values is removed. rc receives that count.
+            ' the same values is removed. rc receives that count, and all but one are put back.
             sql = "DELETE FROM Demand_List WHERE Medicine like ? AND " & _
             "Company like ? AND " & _
             "Stockist like ? AND " & _
@@ -103,6 +105,11 @@ Public Class frmDemandList
                 .Parameters.AddWithValue("@Stockist", e.Row.Cells(2).Value)
                 .Parameters.AddWithValue("@Quantity", e.Row.Cells(3).Value)
                 rc = obj.ExecuteNonQuery
+                ' The columns follow the order of the parameters above.
+                .CommandText = "INSERT INTO Demand_List(Medicine,Company,Stockist,Quantity) values (?,?,?,?)"
+                For i As Integer = 2 To rc
+                    obj.ExecuteNonQuery()
+                Next
                 .Parameters.Clear()
             End With
         Else

@@ -66,7 +66,7 @@ Friend Class frm_Reports
         ]]>.Value
 			
 			
-			LoadDataGridReport(criteria, "Current Stock as on " & ToDate.ToString("dd-MMM-yyyy"), 9)
+			LoadDataGridReport(criteria, "Current Stock as on " & If(radioMonthly.Checked, ToDate, Today).ToString("dd-MMM-yyyy"), 9)
 			Me.Close()
 			Me.Dispose()
 		Else
@@ -143,7 +143,7 @@ Friend Class frm_Reports
 		If radioMonthly.Checked = True Then
 			If radioDetailed.Checked = True Then
 				' H1 lines are matched to Medicine by name, not by ID.
-				LoadDataGridReport("Select Sales.ID As [Bill No], " & Format_date("Sale_Date") & " As [Bill Date], Customer_Name, Doctor_Name, Sale_Details.Medicine, Sale_Details.Batch, Sale_Details.Expiry, Quantity, Cost as [Sales Price], Purchase_Cost as [Purchase Price], (Cost-Purchase_Cost) as Profit " & " FROM Sales, Sale_Details, Medicine  " & " WHERE Sales.ID=Sale_Details.ID and Medicine.Medicine=Sale_Details.Medicine and Medicine.IsH1 = True and " & " Month(Sale_Date)=" & Month(DTPicker1.Value) & " and Year(Sale_Date)=" & Year(DTPicker1.Value) & " GROUP BY Sales.ID, Sale_Date, Customer_Name, Doctor_Name, Sale_Details.Medicine, Batch,Expiry, Quantity, Cost, Purchase_Cost " & " ORDER BY Sale_Date", "Detailed Sales For Year " & Year(DTPicker1.Value) & " Month " & MonthName(Month(DTPicker1.Value)), 10)
+				LoadDataGridReport("Select Sales.ID As [Bill No], " & Format_date("Sale_Date") & " As [Bill Date], Customer_Name, Doctor_Name, Sale_Details.Medicine, Sale_Details.Batch, Sale_Details.Expiry, Quantity, Cost as [Sales Price], Purchase_Cost as [Purchase Price], (Cost-Purchase_Cost) as Profit " & " FROM Sales, Sale_Details, Medicine  " & " WHERE Sales.ID=Sale_Details.ID and Medicine.Medicine=Sale_Details.Medicine and Medicine.IsH1 = True and " & " Month(Sale_Date)=" & Month(DTPicker1.Value) & " and Year(Sale_Date)=" & Year(DTPicker1.Value) & " ORDER BY Sale_Date", "Detailed Sales For Year " & Year(DTPicker1.Value) & " Month " & MonthName(Month(DTPicker1.Value)), 10)
 			Else
 				' Only the H1 summary and yearly reports apply the fixed start-date cutoff; the
 				' detailed H1 view does not.

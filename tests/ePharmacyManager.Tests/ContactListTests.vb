@@ -1,7 +1,7 @@
 Imports e_Pharmacy_Manager.My
 
 Public Class ContactListTests
-    Private Const Names As String = "INSERT INTO Contacts (FullName, Address, L1, L2, M1) VALUES ('D''SOUZA', 'MI ROAD', '0141-222', '---', '98290'), ('MEHTA', '---', '---', '---', '---');" &
+    Private Const Names As String = "INSERT INTO Contacts (FullName, Address, L1, L2, M1) VALUES ('D''SOUZA', 'MI ROAD', '0141-222', '---', '98290'), ('MEHTA (JAIPUR)', '---', '---', '---', '---');" &
         "INSERT INTO Stock (Stockist) VALUES ('RAJ AGENCIES'); INSERT INTO Sales (Doctor_Name) VALUES ('DR SHARMA')"
 
     <Fact>
@@ -35,9 +35,11 @@ Public Class ContactListTests
         StartOn(Names)
         Dim screen = MyProject.Forms.frmContactList
         screen.Show()
-        Assert.Equal({"D'SOUZA", "MEHTA", "RAJ AGENCIES", "DR SHARMA"}, screen.cmbStockist.Items.Cast(Of String))
+        Assert.Equal({"D'SOUZA", "MEHTA (JAIPUR)", "RAJ AGENCIES", "DR SHARMA"}, screen.cmbStockist.Items.Cast(Of String))
         screen.cmbStockist.SelectedItem = "D'SOUZA"
         Assert.Equal({"MI ROAD", "0141-222", "---", "98290"}, {screen.txtAddress.Text, screen.txtLandline1.Text, screen.txtLandline2.Text, screen.txtMobile.Text})
+        screen.cmbStockist.SelectedItem = "MEHTA (JAIPUR)"
+        Assert.Equal({"---", "---", "---", "---"}, {screen.txtAddress.Text, screen.txtLandline1.Text, screen.txtLandline2.Text, screen.txtMobile.Text})
         ' A stockist with no Contacts row clears what the last name showed.
         screen.cmbStockist.SelectedItem = "RAJ AGENCIES"
         Assert.Equal({"", "", "", ""}, {screen.txtAddress.Text, screen.txtLandline1.Text, screen.txtLandline2.Text, screen.txtMobile.Text})
@@ -51,7 +53,7 @@ Public Class ContactListTests
         Dim book As List(Of String) = Nothing
         Dim shown = Modals(Sub() screen.btnViewList.PerformClick(), read:=Sub(f) book = GridRows(CType(f, frm_DataGridReport).DataGridView1))
         Assert.Equal({"Address Book"}, shown)
-        Assert.Equal({"D'SOUZA|0141-222|---|98290|MI ROAD", "MEHTA|---|---|---|---"}, book)
+        Assert.Equal({"D'SOUZA|0141-222|---|98290|MI ROAD", "MEHTA (JAIPUR)|---|---|---|---"}, book)
         Assert.True(screen.IsDisposed)
     End Sub
 End Class

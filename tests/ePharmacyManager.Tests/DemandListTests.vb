@@ -27,6 +27,18 @@ Public Class DemandListTests
     End Sub
 
     <Fact>
+    Public Sub AddResetsTheFormWhenNoMedicineIsListed()
+        StartOn()
+        Dim screen = MyProject.Forms.frmDemandList
+        screen.Show()
+        screen.cmbMedicine.Text = "DOLO"
+        screen.txtQuantity.Text = "10"
+        Assert.Equal({"Demand sucessfully added..."}, Modals(Sub() screen.btnAddDemand.PerformClick()))
+        Assert.Equal({"DOLO||10|"}, Rows("Select * from Demand_List"))
+        Assert.Equal({"", ""}, {screen.cmbMedicine.Text, screen.txtQuantity.Text})
+    End Sub
+
+    <Fact>
     Public Sub AddAsksForMedicineAndQuantityWhenEitherIsEmpty()
         StartOn(Stock)
         Dim screen = MyProject.Forms.frmDemandList
@@ -54,7 +66,8 @@ Public Class DemandListTests
 
     <Fact>
     Public Sub DeleteKeyRemovesTheRowOnYesOnlyAfterAReportToo()
-        StartOn(Stock & ";INSERT INTO Demand_List VALUES ('ALPRAX', 'TORRENT', 5, 'SHAH PHARMA'), ('ALPRAX', 'TORRENT', 7, 'SHAH PHARMA')")
+        ' The same demand stands twice; deleting one keeps the other.
+        StartOn(Stock & ";INSERT INTO Demand_List VALUES ('ALPRAX', 'TORRENT', 5, 'SHAH PHARMA'), ('ALPRAX', 'TORRENT', 5, 'SHAH PHARMA'), ('ALPRAX', 'TORRENT', 7, 'SHAH PHARMA')")
         ' A report disposes Module1.obj, which the delete runs on.
         Modals(Sub() Module1.LoadDataGridReport("Select * from Contacts", "Address Book"))
         Dim screen = MyProject.Forms.frmDemandList
@@ -63,9 +76,9 @@ Public Class DemandListTests
         Dim shown = Modals(Sub() PressDelete(screen.gridBill), DialogResult.No)
         Assert.Single(shown)
         Assert.StartsWith("Do you want to delete this row", shown(0))
-        Assert.Equal(2, Grid(screen).Count)
+        Assert.Equal(3, Grid(screen).Count)
         Modals(Sub() PressDelete(screen.gridBill), DialogResult.Yes)
-        Assert.Equal({"ALPRAX|TORRENT|SHAH PHARMA|7"}, Grid(screen))
-        Assert.Equal({"ALPRAX|TORRENT|7|SHAH PHARMA"}, Rows("Select * from Demand_List"))
+        Assert.Equal({"ALPRAX|TORRENT|SHAH PHARMA|5", "ALPRAX|TORRENT|SHAH PHARMA|7"}, Grid(screen))
+        Assert.Equal({"ALPRAX|TORRENT|5|SHAH PHARMA", "ALPRAX|TORRENT|7|SHAH PHARMA"}, Rows("Select * from Demand_List order by Quantity"))
     End Sub
 End Class

@@ -63,7 +63,8 @@ Public Class ReportsTests
         Dim stock = Function(s As frm_Reports) s.btnPurchases
         ' B2 comes in April and 10 of B1 go in April, so neither counts at the end of March.
         Assert.Equal({"Current Stock as on 31-Mar-2024", "ALPRAX|A1|06/2026|20|30|20|5|15|450|300", "PARACETAMOL|B1|12/2026|100|12|9|30|70|840|630", "Total: 930.00"}, Report(stock, stock:=True))
-        Assert.Equal({"Current Stock as on 31-Mar-2024", "ALPRAX|A1|06/2026|20|30|20|5|15|450|300", "PARACETAMOL|B2|12/2026|50|12|9|0|50|600|450", "PARACETAMOL|B1|12/2026|100|12|9|40|60|720|540", "Total: 1290.00"}, Report(stock, yearly:=True, stock:=True))
+        ' All of it is the stock left today, whatever month the hidden picker holds.
+        Assert.Equal({"Current Stock as on " & Today.ToString("dd-MMM-yyyy"), "ALPRAX|A1|06/2026|20|30|20|5|15|450|300", "PARACETAMOL|B2|12/2026|50|12|9|0|50|600|450", "PARACETAMOL|B1|12/2026|100|12|9|40|60|720|540", "Total: 1290.00"}, Report(stock, yearly:=True, stock:=True))
     End Sub
 
     <Fact>
