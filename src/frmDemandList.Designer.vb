@@ -24,8 +24,8 @@ Partial Class frmDemandList
     Private Sub InitializeComponent()
         Me.cmbMedicine = New System.Windows.Forms.ComboBox()
         Me.lblMedicine = New System.Windows.Forms.Label()
-        Me.lblCost = New System.Windows.Forms.Label()
-        Me.gridBill = New AskingDataGridView()
+        Me.lblQuantity = New System.Windows.Forms.Label()
+        Me.gridDemand = New AskingDataGridView()
         Me.Medicine = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Company = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Stockist = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -39,7 +39,7 @@ Partial Class frmDemandList
         Me.Label1 = New System.Windows.Forms.Label()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.txtQuantity = New System.Windows.Forms.TextBox()
-        CType(Me.gridBill, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.gridDemand, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox2.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -62,26 +62,26 @@ Partial Class frmDemandList
         Me.lblMedicine.TabIndex = 2
         Me.lblMedicine.Text = "Medicine Name*"
         '
-        'lblCost
+        'lblQuantity
         '
-        Me.lblCost.AutoSize = True
-        Me.lblCost.Location = New System.Drawing.Point(10, 119)
-        Me.lblCost.Name = "lblCost"
-        Me.lblCost.Size = New System.Drawing.Size(46, 13)
-        Me.lblCost.TabIndex = 8
-        Me.lblCost.Text = "Quantity"
+        Me.lblQuantity.AutoSize = True
+        Me.lblQuantity.Location = New System.Drawing.Point(10, 119)
+        Me.lblQuantity.Name = "lblQuantity"
+        Me.lblQuantity.Size = New System.Drawing.Size(46, 13)
+        Me.lblQuantity.TabIndex = 8
+        Me.lblQuantity.Text = "Quantity"
         '
-        'gridBill
+        'gridDemand
         '
-        Me.gridBill.AllowUserToAddRows = False
-        Me.gridBill.BackgroundColor = System.Drawing.Color.White
-        Me.gridBill.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.gridBill.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Medicine, Me.Company, Me.Stockist, Me.Quantity})
-        Me.gridBill.Location = New System.Drawing.Point(21, 216)
-        Me.gridBill.Name = "gridBill"
-        Me.gridBill.ReadOnly = True
-        Me.gridBill.Size = New System.Drawing.Size(668, 206)
-        Me.gridBill.TabIndex = 11
+        Me.gridDemand.AllowUserToAddRows = False
+        Me.gridDemand.BackgroundColor = System.Drawing.Color.White
+        Me.gridDemand.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.gridDemand.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Medicine, Me.Company, Me.Stockist, Me.Quantity})
+        Me.gridDemand.Location = New System.Drawing.Point(21, 216)
+        Me.gridDemand.Name = "gridDemand"
+        Me.gridDemand.ReadOnly = True
+        Me.gridDemand.Size = New System.Drawing.Size(668, 206)
+        Me.gridDemand.TabIndex = 11
         '
         'Medicine
         '
@@ -186,7 +186,7 @@ Partial Class frmDemandList
         Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Controls.Add(Me.cmbCompany)
         Me.GroupBox2.Controls.Add(Me.btnAddDemand)
-        Me.GroupBox2.Controls.Add(Me.lblCost)
+        Me.GroupBox2.Controls.Add(Me.lblQuantity)
         Me.GroupBox2.Controls.Add(Me.Label6)
         Me.GroupBox2.Controls.Add(Me.txtQuantity)
         Me.GroupBox2.Controls.Add(Me.cmbMedicine)
@@ -213,7 +213,7 @@ Partial Class frmDemandList
         Me.ControlBox = False
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.lblTitle)
-        Me.Controls.Add(Me.gridBill)
+        Me.Controls.Add(Me.gridDemand)
         Me.Controls.Add(Me.lblMedicine)
         Me.Controls.Add(Me.GroupBox2)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
@@ -222,7 +222,7 @@ Partial Class frmDemandList
         Me.Name = "frmDemandList"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Manage Demand List"
-        CType(Me.gridBill, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.gridDemand, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
         Me.ResumeLayout(False)
@@ -231,8 +231,8 @@ Partial Class frmDemandList
     End Sub
     Friend WithEvents cmbMedicine As System.Windows.Forms.ComboBox
     Friend WithEvents lblMedicine As System.Windows.Forms.Label
-    Friend WithEvents lblCost As System.Windows.Forms.Label
-    Friend WithEvents gridBill As System.Windows.Forms.DataGridView
+    Friend WithEvents lblQuantity As System.Windows.Forms.Label
+    Friend WithEvents gridDemand As System.Windows.Forms.DataGridView
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents cmbCompany As System.Windows.Forms.ComboBox
     Friend WithEvents btnAddDemand As System.Windows.Forms.Button

@@ -11,7 +11,7 @@ Public Class frmDemandList
         Dim cmd As New OleDbCommand("Select * from Demand_List ORDER BY Stockist, Medicine", con)
         Dim dr As OleDbDataReader = cmd.ExecuteReader
         While dr.Read
-            gridBill.Rows.Add(New String() {dr.Item("Medicine").ToString, dr.Item("Company").ToString, dr.Item("Stockist").ToString, dr.Item("Quantity").ToString})
+            gridDemand.Rows.Add(New String() {dr.Item("Medicine").ToString, dr.Item("Company").ToString, dr.Item("Stockist").ToString, dr.Item("Quantity").ToString})
         End While
         dr.Close()
     End Sub
@@ -59,7 +59,7 @@ Public Class frmDemandList
             Exit Sub
         End If
 
-        gridBill.Rows.Add(New String() {cmbMedicine.Text, cmbCompany.Text, cmbStockist.Text, txtQuantity.Text})
+        gridDemand.Rows.Add(New String() {cmbMedicine.Text, cmbCompany.Text, cmbStockist.Text, txtQuantity.Text})
         Dim cmd As New OleDbCommand()
         With cmd
             .CommandType = CommandType.Text
@@ -86,7 +86,7 @@ Public Class frmDemandList
         cmbMedicine.Focus()
     End Sub
 
-    Private Sub gridBill_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles gridBill.UserDeletingRow
+    Private Sub gridDemand_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles gridDemand.UserDeletingRow
         If MsgBox("Do you want to delete this row " & vbCrLf & vbCrLf & "Medicine: " & e.Row.Cells(0).Value & vbCrLf & "Company:" & e.Row.Cells(1).Value & vbCrLf & "Stockist: " & e.Row.Cells(2).Value & vbCrLf & "Quantity: " & e.Row.Cells(3).Value & vbCrLf, MsgBoxStyle.YesNoCancel) = MsgBoxResult.Yes Then
             ' Rows are matched on their four shown values, not on a key, so every table row with
             ' the same values is removed. rc receives that count, and all but one are put back.

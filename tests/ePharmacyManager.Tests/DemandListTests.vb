@@ -5,7 +5,7 @@ Public Class DemandListTests
         "INSERT INTO Stock (Medicine_ID, Stockist) VALUES (1, 'RAJ AGENCIES'), (1, 'MEHTA DISTRIBUTORS'), (2, 'SHAH PHARMA')"
 
     Private Function Grid(ByVal screen As frmDemandList) As List(Of String)
-        Return screen.gridBill.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToList()
+        Return screen.gridDemand.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))).ToList()
     End Function
 
     ' The Delete key as the grid receives it from the keyboard.
@@ -72,12 +72,12 @@ Public Class DemandListTests
         Modals(Sub() Module1.LoadDataGridReport("Select * from Contacts", "Address Book"))
         Dim screen = MyProject.Forms.frmDemandList
         screen.Show()
-        screen.gridBill.Rows(0).Selected = True
-        Dim shown = Modals(Sub() PressDelete(screen.gridBill), DialogResult.No)
+        screen.gridDemand.Rows(0).Selected = True
+        Dim shown = Modals(Sub() PressDelete(screen.gridDemand), DialogResult.No)
         Assert.Single(shown)
         Assert.StartsWith("Do you want to delete this row", shown(0))
         Assert.Equal(3, Grid(screen).Count)
-        Modals(Sub() PressDelete(screen.gridBill), DialogResult.Yes)
+        Modals(Sub() PressDelete(screen.gridDemand), DialogResult.Yes)
         Assert.Equal({"ALPRAX|TORRENT|SHAH PHARMA|5", "ALPRAX|TORRENT|SHAH PHARMA|7"}, Grid(screen))
         Assert.Equal({"ALPRAX|TORRENT|5|SHAH PHARMA", "ALPRAX|TORRENT|7|SHAH PHARMA"}, Rows("Select * from Demand_List order by Quantity"))
     End Sub

@@ -26,7 +26,7 @@ Public Class StartTests
         Modals(Sub() main.btnReports.PerformClick(), DialogResult.Cancel, Sub(f) caption = CType(f, frm_Reports).lblCaption.Text)
         Assert.Equal("Purchase && Sales Reports", caption) ' shown as "Purchase & Sales Reports"
         For i = 1 To 2
-            Modals(Sub() main.btnDemandList.PerformClick(), DialogResult.Cancel, Sub(f) demands.Add(CType(f, frmDemandList).gridBill.Rows.Count))
+            Modals(Sub() main.btnDemandList.PerformClick(), DialogResult.Cancel, Sub(f) demands.Add(CType(f, frmDemandList).gridDemand.Rows.Count))
         Next
         Assert.Equal({1, 1}, demands)
     End Sub
