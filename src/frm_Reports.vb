@@ -15,7 +15,7 @@ Friend Class frm_Reports
 			' quantity sold per medicine, batch and expiry. B sums stock received per batch. With
 			' 100 received, 30 sold, Rate 12 and PTR 9, Remaining is 70, Sale Cost is 840 and
 			' Purchase Cost is 630.
-			Dim criteria As String = <![CDATA[
+			Dim query As String = <![CDATA[
     SELECT Medicine, Batch_No as [Batch No], Expiry, Quantity, Rate as [Sale Price], PTR as [Cost Price], Sold, Remaining, [Sale Cost], [Purchase Cost] FROM (    
        Select B.*, IIf(IsNull(A.Sold),'0',A.Sold) AS Sold,
                     (B.Quantity-IIf(IsNull(A.Sold),'0',A.Sold)) AS Remaining,
@@ -30,12 +30,12 @@ Friend Class frm_Reports
 			If radioMonthly.Checked = True Then
 				' Jet reads # date literals in month/day order, hence MM/dd/yyyy. In yearly mode
 				' Sales is not joined, so sales are counted with no date limit.
-				criteria &= ", Sales WHERE Sales.ID=Sale_Details.ID AND Sale_Date <= #" & ToDate.ToString("MM/dd/yyyy") & "#"
+				query &= ", Sales WHERE Sales.ID=Sale_Details.ID AND Sale_Date <= #" & ToDate.ToString("MM/dd/yyyy") & "#"
 			End If
 			
 			' The leading whitespace keeps GROUP BY apart from the filter text appended just
 			' before it.
-			criteria &= <![CDATA[        GROUP BY Medicine, Batch, Expiry
+			query &= <![CDATA[        GROUP BY Medicine, Batch, Expiry
         ) AS A
         RIGHT JOIN 
         (
@@ -49,13 +49,13 @@ Friend Class frm_Reports
 			If radioMonthly.Checked = True Then
 				' Only stock received up to the month end counts toward Quantity. Rate and PTR are
 				' the Last() values within each batch group.
-				criteria &= " WHERE Stock.On_Date <= #" & ToDate.ToString("MM/dd/yyyy") & "#"
+				query &= " WHERE Stock.On_Date <= #" & ToDate.ToString("MM/dd/yyyy") & "#"
 			End If
 			
 			' RIGHT JOIN keeps batches with no sales, and IIf(IsNull) treats those as zero sold.
 			' The outer WHERE then drops empty and fully sold batches, and the lowest remaining
 			' stock is listed first.
-			criteria &= <![CDATA[        GROUP BY Stock.Medicine_ID, Stock.Batch_No, Stock.Expiry
+			query &= <![CDATA[        GROUP BY Stock.Medicine_ID, Stock.Batch_No, Stock.Expiry
                     ) AS Current_Stock
             WHERE Current_Stock.Medicine_ID = Medicine.ID
         ) AS B
@@ -66,7 +66,7 @@ Friend Class frm_Reports
         ]]>.Value
 			
 			
-			LoadDataGridReport(criteria, "Current Stock as on " & If(radioMonthly.Checked, ToDate, Today).ToString("dd-MMM-yyyy"), 9)
+			LoadDataGridReport(query, "Current Stock as on " & If(radioMonthly.Checked, ToDate, Today).ToString("dd-MMM-yyyy"), 9)
 			Me.Close()
 			Me.Dispose()
 		Else
