@@ -53,31 +53,31 @@ Module Module1
     End Sub
 
     Sub FillCombo(ByVal field As String, ByVal tblName As String, ByVal cmb As ComboBox, Optional clr As Boolean = True)
-        Dim objtempComb As OleDbCommand, objtmp As OleDbDataReader
+        Dim cmd As OleDbCommand, dr As OleDbDataReader
         If clr Then cmb.Items.Clear()
 
-        objtempComb = New OleDbCommand("Select distinct [" & field & "] from " & tblName & " order by " & field, con)
+        cmd = New OleDbCommand("Select distinct [" & field & "] from " & tblName & " order by " & field, con)
         ' The connection must already be open. Column 0 must hold text, because GetString fails on
         ' other types and on nulls.
-        objtmp = objtempComb.ExecuteReader
-        While objtmp.Read
+        dr = cmd.ExecuteReader
+        While dr.Read
             ' Items are appended, so with clr False existing entries stay and repeats are
             ' possible.
-            cmb.Items.Add(objtmp.GetString(0))
+            cmb.Items.Add(dr.GetString(0))
         End While
-        objtmp.Close()
+        dr.Close()
     End Sub
 
     Sub LoadListfromDb(ByVal field As String, ByVal tblName As String, ByVal lst As ArrayList, Optional clr As Boolean = True)
-        Dim objtempComb As OleDbCommand, objtmp As OleDbDataReader
+        Dim cmd As OleDbCommand, dr As OleDbDataReader
         If clr And lst.Count > 0 Then lst.Clear()
 
-        objtempComb = New OleDbCommand("Select distinct [" & field & "] from " & tblName & " order by " & field, con)
-        objtmp = objtempComb.ExecuteReader
-        While objtmp.Read
-            lst.Add(objtmp.GetString(0))
+        cmd = New OleDbCommand("Select distinct [" & field & "] from " & tblName & " order by " & field, con)
+        dr = cmd.ExecuteReader
+        While dr.Read
+            lst.Add(dr.GetString(0))
         End While
-        objtmp.Close()
+        dr.Close()
     End Sub
 
     Sub LoadDataGridReport(ByVal sql As String, ByVal resultTitle As String, Optional ByVal totalCol As Integer = 0)
